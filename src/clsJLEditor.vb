@@ -115,6 +115,13 @@ Module mod_JLEditor
         PLSearch = -1
     End Function
 
+    ''' <summary>
+    ''' The say count of player i, 0 outside Player.
+    ''' </summary>
+    Public Function Player_Counter(ByVal i As Integer) As Integer
+        If i < 0 OrElse i > GameProv.Player.GetUpperBound(0) Then Return 0
+        Return GameProv.Player(i).iSay
+    End Function
 
     Public Sub JLEditSave(ByVal sFileName As String, ByRef sText As String)
         Dim JLES As New JLEditSaver
@@ -214,14 +221,22 @@ Module mod_JLEditor
         End Function
     End Class
 
+    ''' <summary>
+    ''' The clsMarkUp of each file that ReadMarkFiles read, in order of Priority.
+    ''' </summary>
+    Public MarkList As New ArrayList
+
     Public Sub ReadMarkFiles(ByVal Folder As String)
         Dim F As String()
 
         F = System.IO.Directory.GetFiles(Folder, "*.xml")
 
+        MarkList = New ArrayList
         Dim i As Int32
         For i = 0 To F.GetUpperBound(0)
+            MarkList.Add(clsSettingClsBase.Load(Of clsMarkUp)(F(i)))
         Next
+        MarkList.Sort(New clsMarkItemComparer)
     End Sub
 
     ''' <summary>

@@ -49,7 +49,7 @@ Public Class frm_Corpse
                 ary.Add(lst_PL.CheckedItems.Item(i))
 
                 ' A -1 result sets no flag, but the name still stays in the returned list.
-                temp = PLSearch(CStr(lst_PL.CheckedItems.Item(i)))
+                temp = GameProv.PLSearch(CStr(lst_PL.CheckedItems.Item(i)))
                 If temp <> -1 Then
                     'キャラリストにフラグを入れる
                     Player(temp).bDead = True

@@ -10,7 +10,7 @@ Public Class frm_GameInfo
             With .RuleList
                 Dim i As Integer
                 For i = 0 To .RuleList.Count - 1
-                    Me.cmb_Rule.Items.Add(.Item(i))
+                    Me.cmb_Rule.Items.Add(.Rule(i))
                 Next
             End With
         End With

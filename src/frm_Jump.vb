@@ -1,7 +1,7 @@
 Public Class frm_Jump
     Inherits System.Windows.Forms.Form
 
-    Private lCallet As Long
+    Private lCallet As Long = -1
     Public ReadOnly Property Callet() As Long
         Get
             Return lCallet

@@ -1,0 +1,162 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' The main window: the log being edited, its players and roles, and the buttons that write the
+''' chosen markup's items into the log at the caret.
+''' </summary>
+Public Class frm_Main
+
+    ''' <summary>
+    ''' The markup chosen in cmb_Mark.
+    ''' </summary>
+    Public Mark As clsMarkUp
+    Public RuleList As clsRule
+
+    ''' <summary>
+    ''' A heading that MakeIndex found: the line, its number from 1 and the offset of its start.
+    ''' </summary>
+    Public Class clsMidInfo
+        Public Str As String
+        Public Line As Long
+        Public Callet As Long
+    End Class
+
+    <STAThread()> Public Shared Sub Main()
+        Application.Run(New frm_Main)
+    End Sub
+
+    ''' <summary>
+    ''' A data file's path. A relative folder or name is taken from the program's own folder.
+    ''' </summary>
+    Private Shared Function DataFile(ByVal Folder As String, Optional ByVal Name As String = "") As String
+        Return System.IO.Path.Combine(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Folder), Name)
+    End Function
+
+    Private Sub frm_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim i As Integer, YakuList As clsYakuList
+
+        GameProv.Config = clsSettingClsBase.Load(Of clsJLEditorConfig)(DataFile(FILE_CONST))
+        GameProv.Config.Initialize()
+        With GameProv.Config.CfgUser
+            ' Blank names fall back to the data files shipped beside the program.
+            If Trim(.MarkFolder) = "" Then .MarkFolder = "MarkUp"
+            If Trim(.CfgFolder) = "" Then .CfgFolder = "Config"
+            If Trim(.YakuFile) = "" Then .YakuFile = "Yaku.xml"
+            If Trim(.RuleFile) = "" Then .RuleFile = "Rule.xml"
+            If Trim(.DelFile) = "" Then .DelFile = "DelPattern.xml"
+            ReadMarkFiles(DataFile(.MarkFolder))
+            RuleList = clsSettingClsBase.Load(Of clsRule)(DataFile(.CfgFolder, .RuleFile))
+            YakuList = clsSettingClsBase.Load(Of clsYakuList)(DataFile(.CfgFolder, .YakuFile))
+        End With
+
+        ReDim GameProv.Yaku(YakuList.YakuList.Count - 1)
+        For i = 0 To GameProv.Yaku.GetUpperBound(0)
+            GameProv.Yaku(i).sYakuName = YakuList(i)
+            GameProv.Yaku(i).sYakuSName = YakuList.sYakuSName(i)
+        Next
+        ShowPlayers()
+
+        For i = 0 To MarkList.Count - 1
+            cmb_Mark.Items.Add(CType(MarkList(i), clsMarkUp).MarkTitle)
+        Next
+        ComboSel(GameProv.Config.CfgSys.DefMark, cmb_Mark, 0)
+    End Sub
+
+    Private Sub frm_Main_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If GameProv.Config.CfgSys.EndQuery AndAlso _
+           MsgBox("終了してもよろしいですか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, APP_TITLE) <> MsgBoxResult.Yes Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        GameProv.Config.Save(DataFile(FILE_CONST))
+    End Sub
+
+    Private Sub cmb_Mark_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Mark.SelectedIndexChanged
+        Mark = CType(MarkList(cmb_Mark.SelectedIndex), clsMarkUp)
+        GameProv.Config.CfgSys.DefMark = Mark.MarkTitle
+    End Sub
+
+    '------------------------------------------------------------------------------------
+    ' Players
+    '------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' Lists the roles to choose from (hidden, unset, then the roles by index, so that an item's
+    ''' index is iYaku + 2) and the players with their says and roles.
+    ''' </summary>
+    Private Sub ShowPlayers()
+        Dim i As Integer
+
+        cmb_Yaku.Items.Clear()
+        cmb_Yaku.Items.AddRange(New Object() {"非表示", "未設定"})
+        For i = 0 To GameProv.Yaku.GetUpperBound(0)
+            cmb_Yaku.Items.Add(GameProv.Yaku(i).sYakuName)
+        Next
+        lvw_PL.Items.Clear()
+        For i = 0 To GameProv.PLCount - 1
+            With GameProv.Player(i)
+                lvw_PL.Items.Add(.sName).SubItems.AddRange(New String() {CStr(.iSay), CStr(cmb_Yaku.Items(.iYaku + 2))})
+            End With
+        Next
+    End Sub
+
+    Private Sub btn_PickPlayer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_PickPlayer.Click
+        PickPlayer(txt_Log.Text)
+        ShowPlayers()
+    End Sub
+
+    Private Sub lvw_PL_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvw_PL.SelectedIndexChanged
+        If lvw_PL.SelectedIndices.Count = 0 Then Exit Sub
+        cmb_Yaku.SelectedIndex = GameProv.Player(lvw_PL.SelectedIndices(0)).iYaku + 2
+    End Sub
+
+    Private Sub cmb_Yaku_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Yaku.SelectedIndexChanged
+        If lvw_PL.SelectedIndices.Count = 0 OrElse cmb_Yaku.SelectedIndex < 0 Then Exit Sub
+        GameProv.Player(lvw_PL.SelectedIndices(0)).iYaku = cmb_Yaku.SelectedIndex - 2
+        lvw_PL.SelectedItems(0).SubItems(2).Text = cmb_Yaku.Text
+    End Sub
+
+    '------------------------------------------------------------------------------------
+    ' Menus
+    '------------------------------------------------------------------------------------
+
+    Private Sub mnu_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Exit.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Moves the caret to the heading chosen in frm_Jump; -1 leaves it.
+    ''' </summary>
+    Private Sub mnu_Jump_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Jump.Click
+        Using dlg As New frm_Jump
+            dlg.ShowDialog(Me)
+            If dlg.Callet = -1 Then Exit Sub
+            txt_Log.Select(CInt(dlg.Callet), 0)
+            txt_Log.ScrollToCaret()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Lists each line of the log that matches Mark.MidIndex, for frm_Jump.
+    ''' </summary>
+    Public Sub MakeIndex(ByRef ary As ArrayList)
+        Dim Pos As Integer, No As Integer, Line As String
+
+        ary = New ArrayList
+        For Each Raw As String In txt_Log.Text.Split(ControlChars.Lf)
+            No += 1
+            Line = Raw.TrimEnd(ControlChars.Cr)
+            If Regex.IsMatch(Line, Mark.MidIndex) Then
+                ary.Add(New clsMidInfo With {.Str = Line, .Line = No, .Callet = Pos})
+            End If
+            Pos += Raw.Length + 1
+        Next
+    End Sub
+
+    Private Sub mnu_Config_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Config.Click
+        Using dlg As New frm_Config
+            dlg.ShowDialog(Me)
+        End Using
+    End Sub
+
+End Class
