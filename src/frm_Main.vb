@@ -13,6 +13,12 @@ Public Class frm_Main
     Public RuleList As clsRule
 
     ''' <summary>
+    ''' The insert button pressed last, and its own colour.
+    ''' </summary>
+    Private BefButton As Button
+    Private BefColor As Color
+
+    ''' <summary>
     ''' A heading that MakeIndex found: the line, its number from 1 and the offset of its start.
     ''' </summary>
     Public Class clsMidInfo
@@ -72,8 +78,15 @@ Public Class frm_Main
     End Sub
 
     Private Sub cmb_Mark_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Mark.SelectedIndexChanged
+        Dim i As Integer
+
         Mark = CType(MarkList(cmb_Mark.SelectedIndex), clsMarkUp)
         GameProv.Config.CfgSys.DefMark = Mark.MarkTitle
+        cmb_Etc.Items.Clear()
+        For i = 0 To Mark.Etc.Count - 1
+            cmb_Etc.Items.Add(CType(Mark.Etc(i), clsMarkUp.clsMarkUpEtc).Caption)
+        Next
+        If cmb_Etc.Items.Count > 0 Then cmb_Etc.SelectedIndex = 0
     End Sub
 
     '------------------------------------------------------------------------------------
@@ -114,6 +127,134 @@ Public Class frm_Main
         If lvw_PL.SelectedIndices.Count = 0 OrElse cmb_Yaku.SelectedIndex < 0 Then Exit Sub
         GameProv.Player(lvw_PL.SelectedIndices(0)).iYaku = cmb_Yaku.SelectedIndex - 2
         lvw_PL.SelectedItems(0).SubItems(2).Text = cmb_Yaku.Text
+    End Sub
+
+    '------------------------------------------------------------------------------------
+    ' Inserts
+    '------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' Writes s into the log at the caret.
+    ''' </summary>
+    Private Sub InsertText(ByVal s As String)
+        txt_Log.SelectionLength = 0
+        txt_Log.SelectedText = s
+    End Sub
+
+    Private Function Fill(ByVal Item As String, ByVal Value As String) As String
+        Return Item.Replace(Mark.Inmark, Value)
+    End Function
+
+    ''' <summary>
+    ''' The markup item that the button's Tag names.
+    ''' </summary>
+    Private Function TagItem(ByVal sender As Object) As String
+        Return CStr(GetType(clsMarkUp).GetField(CStr(CType(sender, Button).Tag)).GetValue(Mark))
+    End Function
+
+    ''' <summary>
+    ''' With Config.CfgSys.BefButtonChg, the button pressed last takes BefButtonColor; the one
+    ''' before gets its own colour back.
+    ''' </summary>
+    Private Sub Pressed(ByVal sender As Object)
+        If BefButton IsNot Nothing Then BefButton.BackColor = BefColor
+        BefButton = Nothing
+        If Not GameProv.Config.CfgSys.BefButtonChg Then Exit Sub
+        BefButton = CType(sender, Button)
+        BefColor = BefButton.BackColor
+        BefButton.BackColor = Color.FromArgb(GameProv.Config.CfgSys.BefButtonColor)
+    End Sub
+
+    ''' <summary>
+    ''' The number of Day titles in s: Mark.Day with a number in place of Inmark.
+    ''' </summary>
+    Private Function DayCount(ByVal s As String) As Integer
+        Dim i As Integer, Parts() As String = Mark.Day.Split(New String() {Mark.Inmark}, StringSplitOptions.None)
+        For i = 0 To Parts.GetUpperBound(0)
+            Parts(i) = Regex.Escape(Parts(i))
+        Next
+        Return Regex.Matches(s, Join(Parts, "\d+")).Count
+    End Function
+
+    ''' <summary>
+    ''' Inserts the heading that the button's Tag names, numbered by the Day titles above the caret
+    ''' plus one, between Config.CfgSys.AutoLineFeed line breaks.
+    ''' </summary>
+    Private Sub btn_Heading_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Day.Click, btn_Kaigi.Click, btn_Vote.Click, btn_Room.Click, btn_Yoru.Click
+        Dim LF As String = Replace(Space(GameProv.Config.CfgSys.AutoLineFeed), " ", vbCrLf)
+
+        Pressed(sender)
+        InsertText(LF & Fill(TagItem(sender), CStr(DayCount(txt_Log.Text.Substring(0, txt_Log.SelectionStart)) + 1)) & LF)
+        If sender Is btn_Day AndAlso GameProv.Config.CfgSys.TitleWithDead Then InsertDead()
+    End Sub
+
+    Private Sub btn_Item_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Header.Click, btn_Footer.Click, btn_Filler1.Click, btn_Filler2.Click, btn_Filler3.Click
+        Pressed(sender)
+        InsertText(TagItem(sender))
+    End Sub
+
+    Private Sub btn_Etc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Etc.Click
+        Pressed(sender)
+        If cmb_Etc.SelectedIndex < 0 Then Exit Sub
+        InsertText(CType(Mark.Etc(cmb_Etc.SelectedIndex), clsMarkUp.clsMarkUpEtc).Value)
+    End Sub
+
+    Private Sub btn_Dead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Dead.Click
+        Pressed(sender)
+        InsertDead()
+    End Sub
+
+    Private Sub InsertDead()
+        Using dlg As New frm_Corpse
+            dlg.ShowDialog(Me)
+            If dlg.CorpseAry IsNot Nothing Then InsertText(Fill(Mark.Dead, Join(dlg.CorpseAry.ToArray(), "、")) & vbCrLf)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Head, then each item of Ary, each on its own line.
+    ''' </summary>
+    Private Shared Function Block(ByVal Head As String, ByVal Ary As ArrayList) As String
+        Block = Head & vbCrLf
+        For Each Line As String In Ary
+            Block &= Line & vbCrLf
+        Next
+    End Function
+
+    Private Sub btn_Voted_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Voted.Click
+        Dim s As String
+
+        Pressed(sender)
+        Using dlg As New frm_Voted
+            dlg.ShowDialog(Me)
+            If dlg.VoteAry Is Nothing Then Exit Sub
+            s = Block(Mark.Voted, dlg.VoteAry)
+            If dlg.Rinch <> "" Then s &= Fill(Mark.Deadv, dlg.Rinch) & vbCrLf
+            InsertText(s)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Each room also goes into GameProv.AryRoomJ, once, for frm_RoomName to offer.
+    ''' </summary>
+    Private Sub btn_Roomd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Roomd.Click
+        Pressed(sender)
+        Using dlg As New frm_Roomd
+            dlg.ShowDialog(Me)
+            If dlg.RoomAry Is Nothing Then Exit Sub
+            For Each Room As String In dlg.RoomAry
+                If Not GameProv.AryRoomJ.Contains(Room) Then GameProv.AryRoomJ.Add(Room)
+            Next
+            InsertText(Block(Mark.Roomd, dlg.RoomAry))
+        End Using
+    End Sub
+
+    Private Sub btn_RoomName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_RoomName.Click
+        Pressed(sender)
+        Using dlg As New frm_RoomName
+            dlg.ShowDialog(Me)
+            If dlg.RoomName IsNot Nothing Then InsertText(Fill(Mark.RoomName, dlg.RoomName) & vbCrLf)
+        End Using
     End Sub
 
     '------------------------------------------------------------------------------------

@@ -45,6 +45,33 @@ Module UI
     End Sub
 
     ''' <summary>
+    ''' Clicks a label of a dialog; while the player menu that it shows is up, Act runs on the menu's
+    ''' items, then the menu closes.
+    ''' </summary>
+    Sub AtMenu(ByVal D As Form, ByVal Label As String, ByVal Act As Action(Of Menu.MenuItemCollection))
+        Dim Ctx As Menu = CType(D.GetType().GetProperty("ctx_PLList", Hidden).GetValue(D, Nothing), Menu)
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Tm.Stop()
+                                Act(Ctx.MenuItems)
+                                Dim Tracker As Object = GetType(Menu).GetField("tracker", Hidden).GetValue(Ctx)
+                                Tracker.GetType().GetMethod("Deactivate", Hidden Or Reflection.BindingFlags.Public).Invoke(Tracker, Nothing)
+                            End Sub
+        Tm.Start()
+        GetType(Control).GetMethod("OnClick", Hidden).Invoke(D.Controls.Find(Label, True)(0), New Object() {EventArgs.Empty})
+    End Sub
+
+    Function MenuTexts(ByVal D As Form, ByVal Label As String) As List(Of String)
+        Dim Texts As List(Of String) = Nothing
+        AtMenu(D, Label, Sub(Items) Texts = Items.Cast(Of MenuItem)().Select(Function(I) I.Text).ToList())
+        Return Texts
+    End Function
+
+    Sub Pick(ByVal D As Form, ByVal Label As String, ByVal Name As String)
+        AtMenu(D, Label, Sub(Items) Items.Cast(Of MenuItem)().First(Function(I) I.Text = Name).PerformClick())
+    End Sub
+
+    ''' <summary>
     ''' Starts the main window with Config.xml written from Cfg, or with none, runs Act and closes
     ''' the window.
     ''' </summary>
@@ -70,4 +97,20 @@ Module UI
         Main.btn_PickPlayer.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Ann the villager, Bob the werewolf and Cid the seer, by the shipped role file.
+    ''' </summary>
+    Sub Game(ByVal Main As frm_Main)
+        Paste(Main, "Ann: a" & vbCrLf & "Bob: b" & vbCrLf & "Cid: c" & vbCrLf)
+        GameProv.Player(0).iYaku = 1
+        GameProv.Player(1).iYaku = 5
+        GameProv.Player(2).iYaku = 2
+    End Sub
+
+    ''' <summary>
+    ''' Puts the caret at the end of the log.
+    ''' </summary>
+    Sub ToEnd(ByVal Main As frm_Main)
+        Main.txt_Log.Select(Main.txt_Log.TextLength, 0)
+    End Sub
 End Module
