@@ -11,6 +11,7 @@ Public Class frm_Main
     ''' </summary>
     Public Mark As clsMarkUp
     Public RuleList As clsRule
+    Private DelPattern As clsDelPattern
 
     ''' <summary>
     ''' The insert button pressed last, and its own colour.
@@ -52,6 +53,7 @@ Public Class frm_Main
             If Trim(.DelFile) = "" Then .DelFile = "DelPattern.xml"
             ReadMarkFiles(DataFile(.MarkFolder))
             RuleList = clsSettingClsBase.Load(Of clsRule)(DataFile(.CfgFolder, .RuleFile))
+            DelPattern = clsSettingClsBase.Load(Of clsDelPattern)(DataFile(.CfgFolder, .DelFile))
             YakuList = clsSettingClsBase.Load(Of clsYakuList)(DataFile(.CfgFolder, .YakuFile))
         End With
 
@@ -66,6 +68,10 @@ Public Class frm_Main
             cmb_Mark.Items.Add(CType(MarkList(i), clsMarkUp).MarkTitle)
         Next
         ComboSel(GameProv.Config.CfgSys.DefMark, cmb_Mark, 0)
+
+        For i = 0 To DelPattern.DelList.Count - 1
+            clb_Del.Items.Add(DelPattern(i), CType(DelPattern.DelList(i), clsDelPattern.clsRegexList).DefVal)
+        Next
     End Sub
 
     Private Sub frm_Main_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
@@ -258,8 +264,116 @@ Public Class frm_Main
     End Sub
 
     '------------------------------------------------------------------------------------
+    ' Game info and role table
+    '------------------------------------------------------------------------------------
+
+    Private Shared Function Wide(ByVal n As Integer) As String
+        Return StrConv(CStr(n), VbStrConv.Wide)
+    End Function
+
+    ''' <summary>
+    ''' s with Token replaced by Value; a token left empty in the markup file is skipped.
+    ''' </summary>
+    Private Shared Function Rep(ByVal s As String, ByVal Token As String, ByVal Value As String) As String
+        If Token = "" Then Return s
+        Return s.Replace(Token, Value)
+    End Function
+
+    ''' <summary>
+    ''' Template with each token of Mark.HaiyakuListMark replaced by the value it stands for.
+    ''' </summary>
+    Private Function FillList(ByVal Template As String) As String
+        Dim T As clsMarkUp.clsHaiyakuListMark = Mark.HaiyakuListMark
+        If T Is Nothing Then Return Template
+
+        Dim i As Integer, Persons As Integer, Stay As Integer, Days As Integer = DayCount(txt_Log.Text)
+        Dim Balance As New ArrayList, Used As New ArrayList, Haiyaku As New ArrayList, Sikai As String = ""
+        Dim Count(GameProv.Yaku.GetUpperBound(0)) As Integer
+        Dim NumWide As Boolean = Mark.HaiyakuSetting IsNot Nothing AndAlso Mark.HaiyakuSetting.NumWideChar
+        For i = 0 To GameProv.PLCount - 1
+            With GameProv.Player(i)
+                If .iYaku = YAKU_SIKAI Then Sikai = .sName
+                If .iYaku > 0 Then
+                    Count(.iYaku) += 1
+                    Persons += 1
+                    If Not .bDead Then Stay += 1
+                    Haiyaku.Add(GameProv.PLNameD(i))
+                End If
+            End With
+        Next
+        For i = 1 To Count.GetUpperBound(0)
+            If Count(i) > 0 Then
+                Used.Add(GameProv.Yaku(i).sYakuName)
+                Balance.Add(GameProv.Yaku(i).sYakuName & IIf(NumWide, Wide(Count(i)), Count(i)))
+            End If
+        Next
+
+        Dim s As String = Template
+        With GameProv.info
+            s = Rep(s, T.Rule, .Rule)
+            s = Rep(s, T.PersonsWide, Wide(Persons))
+            s = Rep(s, T.PersonsHalf, CStr(Persons))
+            s = Rep(s, T.YakuBalance, Join(Balance.ToArray(), "、"))
+            s = Rep(s, T.Deadline, Mark.GuardsCaption)
+            s = Rep(s, T.GuardsDayWide, Wide(.GuardsDay))
+            s = Rep(s, T.GuardsDayHalf, CStr(.GuardsDay))
+            s = Rep(s, T.GuardsTime, IIf(.GuardsTime = mod_JLEditor.GuardsTime.Yuu, Mark.GuardsYuu, Mark.GuardsAsa))
+            s = Rep(s, T.Winner, .Winner)
+            s = Rep(s, T.GameWide, Wide(.GameNo))
+            s = Rep(s, T.GameHalf, CStr(.GameNo))
+            s = Rep(s, T.GameDayWide, Wide(Days))
+            s = Rep(s, T.GameDayHalf, CStr(Days))
+            s = Rep(s, T.RealDate, Format(.GameDate, T.Format))
+            s = Rep(s, T.YearWide, Wide(.GameDate.Year))
+            s = Rep(s, T.MonthWide, Wide(.GameDate.Month))
+            s = Rep(s, T.DayWide, Wide(.GameDate.Day))
+            s = Rep(s, T.YearHalf, CStr(.GameDate.Year))
+            s = Rep(s, T.MonthHalf, CStr(.GameDate.Month))
+            s = Rep(s, T.DayHalf, CStr(.GameDate.Day))
+            s = Rep(s, T.YakuList, Join(Used.ToArray(), "、"))
+            s = Rep(s, T.Haiyaku, Join(Haiyaku.ToArray(), vbCrLf))
+            s = Rep(s, T.Sikai, Sikai)
+            s = Rep(s, T.StayWide, Wide(Stay))
+            s = Rep(s, T.StayHalf, CStr(Stay))
+            s = Rep(s, T.EditBy, .EditBy)
+            s = Rep(s, T.Siten, .Siten)
+        End With
+        Return s
+    End Function
+
+    Private Sub btn_List_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_GameInfo.Click, btn_HaiyakuList.Click
+        Pressed(sender)
+        InsertText(FillList(TagItem(sender)))
+    End Sub
+
+    '------------------------------------------------------------------------------------
     ' Menus
     '------------------------------------------------------------------------------------
+
+    Private Sub mnu_New_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_New.Click
+        txt_Log.Text = ""
+        ReDim GameProv.Player(0)
+        GameProv.FlgReadLog = False
+        GameProv.AryRoomJ.Clear()
+        GameProv.info = GameProv.NewInfo()
+        ShowPlayers()
+    End Sub
+
+    Private Sub mnu_Open_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Open.Click
+        Dim s As String = txt_Log.Text
+
+        If dlg_Open.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        ' A file that fails to load leaves the game and s as they were.
+        JLEditLoad(dlg_Open.FileName, s)
+        txt_Log.Text = s
+        ShowPlayers()
+    End Sub
+
+    Private Sub mnu_Save_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Save.Click
+        Dim s As String = txt_Log.Text
+
+        If dlg_Save.ShowDialog(Me) = DialogResult.OK Then JLEditSave(dlg_Save.FileName, s)
+    End Sub
 
     Private Sub mnu_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Exit.Click
         Me.Close()
@@ -294,10 +408,72 @@ Public Class frm_Main
         Next
     End Sub
 
+    ''' <summary>
+    ''' Puts Head in front of, and Tail behind, each line of the range that Value picks by the
+    ''' EDIT_ constants; with SkipEmpty, empty lines are left as they are.
+    ''' </summary>
+    Private Sub EditLines(ByVal Value As Integer, ByVal Head As String, ByVal Tail As String, ByVal SkipEmpty As Boolean)
+        Dim i As Integer, Line As String
+        Dim iStart As Integer = 0, iEnd As Integer = txt_Log.TextLength
+
+        Select Case Value
+            Case EDIT_SELECTED
+                iStart = txt_Log.SelectionStart
+                iEnd = iStart + txt_Log.SelectionLength
+            Case EDIT_OVER
+                iEnd = txt_Log.SelectionStart
+            Case EDIT_UNDER
+                iStart = txt_Log.SelectionStart
+            Case EDIT_CANCEL
+                Exit Sub
+        End Select
+        Dim Lines() As String = txt_Log.Text.Substring(iStart, iEnd - iStart).Split(ControlChars.Lf)
+        For i = 0 To Lines.GetUpperBound(0)
+            Line = Lines(i).TrimEnd(ControlChars.Cr)
+            If Line <> "" OrElse Not SkipEmpty Then Lines(i) = Head & Line & Tail & Lines(i).Substring(Line.Length)
+        Next
+        txt_Log.Text = txt_Log.Text.Substring(0, iStart) & Join(Lines, vbLf) & txt_Log.Text.Substring(iEnd)
+    End Sub
+
+    Private Sub mnu_PTdlg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Color.Click, mnu_InsChar.Click
+        Using dlg As New frm_PTdlg
+            dlg.ColorVisible = sender Is mnu_Color
+            dlg.Value = EDIT_CANCEL
+            dlg.ShowDialog(Me)
+            If dlg.ColorVisible Then
+                EditLines(dlg.Value, Fill(Mark.ColorChange1, dlg.PTColor), Mark.ColorChange2, True)
+            ElseIf dlg.PTColor <> "" Then
+                EditLines(dlg.Value, dlg.PTColor, "", False)
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Removes every match of each checked delete pattern from the log.
+    ''' </summary>
+    Private Sub btn_Del_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Del.Click
+        Dim s As String = txt_Log.Text
+
+        For Each i As Integer In clb_Del.CheckedIndices
+            s = Regex.Replace(s, DelPattern.Regex(i), "", RegexOptions.Multiline)
+        Next
+        txt_Log.Text = s
+    End Sub
+
+    Private Sub mnu_GameInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_GameInfo.Click
+        Using dlg As New frm_GameInfo
+            dlg.ShowDialog(Me)
+        End Using
+    End Sub
+
     Private Sub mnu_Config_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Config.Click
         Using dlg As New frm_Config
             dlg.ShowDialog(Me)
         End Using
     End Sub
 
+    Private Sub mnu_About_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_About.Click
+        MsgBox(APP_TITLE & vbCrLf & "Version " & INFO_VERSION & " (" & INFO_RELEASE & ")" & vbCrLf & _
+               INFO_COPYRIGHT & vbCrLf & INFO_SITEURL, MsgBoxStyle.Information, APP_TITLE)
+    End Sub
 End Class

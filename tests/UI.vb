@@ -45,6 +45,19 @@ Module UI
     End Sub
 
     ''' <summary>
+    ''' Answers the next open or save dialog with the file Path.
+    ''' </summary>
+    Sub OnFileDialog(ByVal Path As String)
+        OnForm(Function(F) F.GetType().Name = "DialogForm", _
+               Sub(F)
+                   For Each C As Control In F.Controls
+                       If C.GetType() Is GetType(ComboBox) AndAlso CType(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = Path
+                   Next
+                   F.AcceptButton.PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Clicks a label of a dialog; while the player menu that it shows is up, Act runs on the menu's
     ''' items, then the menu closes.
     ''' </summary>
