@@ -171,16 +171,18 @@ Module mod_JLEditor
     End Sub
 
     Public Function LoadFromBinaryFile(ByVal path As String) As Object
-        Dim fs As New System.IO.FileStream( _
+        ' Using closes the file also when Deserialize throws, so a file that fails to load stays
+        ' free to be written.
+        Using fs As New System.IO.FileStream( _
             path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-        bf.Binder = New SaveDataBinder
-        'デシリアル化し、読み込む
-        Dim obj As Object = bf.Deserialize(fs)
-        fs.Close()
+            Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            bf.Binder = New SaveDataBinder
+            'デシリアル化し、読み込む
+            Dim obj As Object = bf.Deserialize(fs)
 
-        'デシリアル化したオブジェクトを返す
-        Return obj
+            'デシリアル化したオブジェクトを返す
+            Return obj
+        End Using
     End Function
 
     'セーブデータに含まれてよい型だけを読み込む
