@@ -226,7 +226,7 @@ Module mod_JLEditor
     ''' <summary>
     ''' The clsMarkUp of each file that ReadMarkFiles read, in order of Priority.
     ''' </summary>
-    Public MarkList As New ArrayList
+    Public MarkList As ArrayList
 
     Public Sub ReadMarkFiles(ByVal Folder As String)
         Dim F As String()
