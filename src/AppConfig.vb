@@ -64,9 +64,10 @@ Public Class clsJLEditorConfig
                 End
             End If
         End If
-        ' An empty version means no earlier start was recorded, so this sets the first-run default
-        ' of 2. It has to run before the next line overwrites BefVersion.
-        If CfgSys.BefVersion = "" Then CfgSys.AutoLineFeed = 2
+        ' An empty version means no earlier start was recorded, so this sets the first-run defaults:
+        ' 2 line feeds and the 208,255,255 button colour. It has to run before the next line
+        ' overwrites BefVersion.
+        If CfgSys.BefVersion = "" Then CfgSys.AutoLineFeed = 2 : CfgSys.BefButtonColor = Color.FromArgb(208, 255, 255).ToArgb()
         CfgSys.BefVersion = mod_JLEditor.INFO_VERSION
     End Sub
 End Class

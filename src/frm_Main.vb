@@ -183,14 +183,17 @@ Public Class frm_Main
     End Function
 
     ''' <summary>
-    ''' Inserts the heading that the button's Tag names, numbered by the Day titles above the caret
-    ''' plus one, between Config.CfgSys.AutoLineFeed line breaks.
+    ''' Inserts the heading that the button's Tag names, between Config.CfgSys.AutoLineFeed line
+    ''' breaks. Day opens the next day: the Day titles above the caret plus one; the others belong
+    ''' to the day above them (1 when there is none).
     ''' </summary>
     Private Sub btn_Heading_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Day.Click, btn_Kaigi.Click, btn_Vote.Click, btn_Room.Click, btn_Yoru.Click
         Dim LF As String = Replace(Space(GameProv.Config.CfgSys.AutoLineFeed), " ", vbCrLf)
+        Dim Days As Integer = DayCount(txt_Log.Text.Substring(0, txt_Log.SelectionStart))
 
         Pressed(sender)
-        InsertText(LF & Fill(TagItem(sender), CStr(DayCount(txt_Log.Text.Substring(0, txt_Log.SelectionStart)) + 1)) & LF)
+        If sender Is btn_Day Then Days += 1 Else Days = Math.Max(Days, 1)
+        InsertText(LF & Fill(TagItem(sender), CStr(Days)) & LF)
         If sender Is btn_Day AndAlso GameProv.Config.CfgSys.TitleWithDead Then InsertDead()
     End Sub
 
@@ -419,7 +422,7 @@ Public Class frm_Main
         Select Case Value
             Case EDIT_SELECTED
                 iStart = txt_Log.SelectionStart
-                iEnd = iStart + txt_Log.SelectionLength
+                iEnd = iStart + txt_Log.SelectedText.Length
             Case EDIT_OVER
                 iEnd = txt_Log.SelectionStart
             Case EDIT_UNDER

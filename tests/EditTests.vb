@@ -25,7 +25,7 @@ Public Class EditTests
                      For Each Run As String() In {({"opt_ALL", "", Red & "a</font>" & vbCrLf & vbCrLf & Red & "b</font>" & vbCrLf & Red & "c</font>"}),
                                                   ({"opt_Over", "", Red & "a</font>" & vbCrLf & vbCrLf & Red & "b</font>" & vbCrLf & "c"}),
                                                   ({"opt_Under", "", "a" & vbCrLf & vbCrLf & "b" & vbCrLf & Red & "c</font>"}),
-                                                  ({"opt_Selected", "b", "a" & vbCrLf & vbCrLf & Red & "b</font>" & vbCrLf & "c"})}
+                                                  ({"opt_Selected", vbCrLf & "b" & vbCrLf, "a" & vbCrLf & vbCrLf & Red & "b</font>" & vbCrLf & "c"})}
                          Main.txt_Log.Text = Text3
                          Main.txt_Log.Select(Text3.IndexOf("c"), Run(1).Length)
                          If Run(1) <> "" Then Main.txt_Log.Select(Text3.IndexOf(Run(1)), Run(1).Length)

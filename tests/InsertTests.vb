@@ -9,10 +9,16 @@ Public Class InsertTests
                      Main.txt_Log.Text = "<h2>1日目</h2>" & vbCrLf
                      ToEnd(Main)
                      Main.btn_Kaigi.PerformClick()
-                     Assert.Equal("<h2>1日目</h2>" & vbCrLf & vbCrLf & "<h3>2日目 会議</h3>" & vbCrLf, Main.txt_Log.Text)
-                     Main.txt_Log.Select(0, 0)
+                     Assert.Equal("<h2>1日目</h2>" & vbCrLf & vbCrLf & "<h3>1日目 会議</h3>" & vbCrLf, Main.txt_Log.Text)
+                     ToEnd(Main)
                      Main.btn_Day.PerformClick()
-                     Assert.StartsWith(vbCrLf & "<h2>1日目</h2>" & vbCrLf & "<h2>1日目</h2>", Main.txt_Log.Text)
+                     Assert.EndsWith(vbCrLf & "<h2>2日目</h2>" & vbCrLf, Main.txt_Log.Text)
+                     Main.txt_Log.Select(Main.txt_Log.Text.IndexOf("<h2>2日目"), 0)
+                     Main.btn_Yoru.PerformClick()
+                     Assert.Contains("<h3>1日目 夜の部屋</h3>" & vbCrLf & "<h2>2日目</h2>", Main.txt_Log.Text)
+                     Main.txt_Log.Select(0, 0)
+                     Main.btn_Vote.PerformClick()
+                     Assert.StartsWith(vbCrLf & "<h3>1日目 投票</h3>" & vbCrLf & "<h2>1日目</h2>", Main.txt_Log.Text)
 
                      Dim Opened As Boolean
                      GameProv.Config.CfgSys.TitleWithDead = True
@@ -30,6 +36,8 @@ Public Class InsertTests
         WithMain(Sub(Main)
                      Dim Own As Color = Main.btn_Day.BackColor
                      GameProv.Config.CfgSys.BefButtonChg = True
+                     Main.btn_Footer.PerformClick()
+                     Assert.Equal(Color.FromArgb(208, 255, 255), Main.btn_Footer.BackColor)
                      GameProv.Config.CfgSys.BefButtonColor = Color.Red.ToArgb()
                      Main.btn_Day.PerformClick()
                      Assert.Equal(Color.Red.ToArgb(), Main.btn_Day.BackColor.ToArgb())
