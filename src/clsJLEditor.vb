@@ -157,17 +157,17 @@ Module mod_JLEditor
     End Sub
 
     ''' <summary>
-    ''' FileMode.Create truncates an existing file.
+    ''' FileMode.Create truncates an existing file. Using closes it also when Serialize throws.
     ''' </summary>
     Public Sub SaveToBinaryFile(ByVal obj As Object, ByVal path As String)
         '書き込むファイルが既に存在している場合は、上書きする
-        Dim fs As New System.IO.FileStream( _
+        Using fs As New System.IO.FileStream( _
             path, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-        'BinaryFormatオブジェクトを作成
-        Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-        'シリアル化し、バイナリファイルに書き込む
-        bf.Serialize(fs, obj)
-        fs.Close()
+            'BinaryFormatオブジェクトを作成
+            Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            'シリアル化し、バイナリファイルに書き込む
+            bf.Serialize(fs, obj)
+        End Using
     End Sub
 
     Public Function LoadFromBinaryFile(ByVal path As String) As Object
