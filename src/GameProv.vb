@@ -49,10 +49,6 @@ Public Class GameProv
         End With
     End Function
 
-    Public Shared Function get_PLNameD(ByVal i As Integer) As String
-        Return PLNameD(i)
-    End Function
-
     ''' <summary>
     ''' The index of the named player whose plain or display name is sName, or -1.
     ''' </summary>

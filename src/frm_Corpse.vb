@@ -24,7 +24,7 @@ Public Class frm_Corpse
         For i = 0 To Player.GetUpperBound(0)
             ' Only players with iYaku above zero are offered.
             If Player(i).iYaku > 0 Then
-                lst_PL.Items.Add(get_PLNameD(i), CheckState.Unchecked)
+                lst_PL.Items.Add(PLNameD(i), CheckState.Unchecked)
             End If
         Next
 

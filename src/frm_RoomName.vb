@@ -29,7 +29,7 @@ Public Class frm_RoomName
         ' PLCount itself is included as an index; unnamed players and those with iYaku 0 are
         ' skipped.
         For i = 0 To GameProv.PLCount
-            str = GameProv.get_PLNameD(i)
+            str = GameProv.PLNameD(i)
             '観戦中のプレイヤーはどーでもいいでしょう。
             If str <> "" AndAlso GameProv.Player(i).iYaku <> 0 Then
                 PLList.Add(str)

@@ -75,7 +75,7 @@ Public Class MainTests
                      Paste(Main, "Ann: hi" & vbCrLf & "Bob: yo")
                      GameProv.Player(0).iYaku = YAKU_SIKAI
                      Assert.Equal(2, GameProv.PLCount)
-                     Assert.Equal("Ann司", GameProv.get_PLNameD(0))
+                     Assert.Equal("Ann司", GameProv.PLNameD(0))
                      Assert.Equal("Bob", GameProv.PLNameD(1))
                      Assert.Equal("", GameProv.PLNameD(2))
                      Assert.Equal(0, GameProv.PLSearch("Ann司"))
