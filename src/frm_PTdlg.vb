@@ -34,7 +34,7 @@ Public Class frm_PTdlg
     Private Sub Button2_Click(ByVal sender As Object, _
                               ByVal e As System.EventArgs) _
                               Handles Button2.Click
-        Value = -1
+        Value = EDIT_CANCEL
         Me.Close()
     End Sub
 
@@ -42,13 +42,13 @@ Public Class frm_PTdlg
                               ByVal e As System.EventArgs) _
                               Handles Button1.Click
         If opt_ALL.Checked = True Then
-            Value = 0
+            Value = EDIT_ALL
         ElseIf opt_Selected.Checked = True Then
-            Value = 1
+            Value = EDIT_SELECTED
         ElseIf opt_Over.Checked = True Then
-            Value = 2
+            Value = EDIT_OVER
         ElseIf opt_Under.Checked = True Then
-            Value = 3
+            Value = EDIT_UNDER
         End If
 
         If ColorVisible = True Then
