@@ -22,8 +22,8 @@ Public Class frm_Corpse
 
         lst_PL.Items.Clear()
         For i = 0 To Player.GetUpperBound(0)
-            ' Only players with iYaku above zero are offered.
-            If Player(i).iYaku > 0 Then
+            ' Only players with a role above YAKU_SIKAI are offered.
+            If Player(i).iYaku > YAKU_SIKAI Then
                 lst_PL.Items.Add(PLNameD(i), CheckState.Unchecked)
             End If
         Next

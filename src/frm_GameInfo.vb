@@ -19,11 +19,11 @@ Public Class frm_GameInfo
         cmb_Game.SelectedIndex = GameProv.info.GameNo - 1
         ' The guard list starts at day 2, so GuardsDay 4 selects index 2.
         cmb_Guards.SelectedIndex = GameProv.info.GuardsDay - 2
-        ' Values other than 0 and 1 leave both time options unchecked.
+        ' Other values leave both time options unchecked.
         Select Case GameProv.info.GuardsTime
-            Case 0
+            Case GuardsTime.Asa
                 Me.opt_Asa.Checked = True
-            Case 1
+            Case GuardsTime.Yuu
                 Me.opt_Yuu.Checked = True
         End Select
         Call ComboSel(GameProv.info.Rule, cmb_Rule, 0)
@@ -35,8 +35,8 @@ Public Class frm_GameInfo
         Dim intLp As Integer
         For intLp = 0 To GameProv.PLCount - 1
             With GameProv.Player(intLp)
-                ' Players with iYaku -2 are left out of both name lists.
-                If .iYaku <> -2 Then
+                ' Hidden players (YAKU_HIDDEN) are left out of both name lists.
+                If .iYaku <> YAKU_HIDDEN Then
                     cmb_EditBy.Items.Add(.sName)
                     cmb_Siten.Items.Add(.sName)
                 End If
@@ -71,9 +71,9 @@ Public Class frm_GameInfo
         GameProv.info.GuardsDay = cmb_Guards.SelectedIndex + 2
         ' Morning is stored unless evening is checked.
         If Me.opt_Yuu.Checked = False Then
-            GameProv.info.GuardsTime = 0
+            GameProv.info.GuardsTime = GuardsTime.Asa
         Else
-            GameProv.info.GuardsTime = 1
+            GameProv.info.GuardsTime = GuardsTime.Yuu
         End If
         GameProv.info.Rule = cmb_Rule.Text
         GameProv.info.Winner = cmb_Winner.Text

@@ -296,7 +296,7 @@ Public Class frm_Main
         For i = 0 To GameProv.PLCount - 1
             With GameProv.Player(i)
                 If .iYaku = YAKU_SIKAI Then Sikai = .sName
-                If .iYaku > 0 Then
+                If .iYaku > YAKU_SIKAI Then
                     Count(.iYaku) += 1
                     Persons += 1
                     If Not .bDead Then Stay += 1

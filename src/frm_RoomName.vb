@@ -26,12 +26,12 @@ Public Class frm_RoomName
         '初期化
         PLList = New ArrayList
 
-        ' PLCount itself is included as an index; unnamed players and those with iYaku 0 are
-        ' skipped.
+        ' PLCount itself is included as an index; unnamed players and the moderator
+        ' (YAKU_SIKAI) are skipped.
         For i = 0 To GameProv.PLCount
             str = GameProv.PLNameD(i)
             '観戦中のプレイヤーはどーでもいいでしょう。
-            If str <> "" AndAlso GameProv.Player(i).iYaku <> 0 Then
+            If str <> "" AndAlso GameProv.Player(i).iYaku <> YAKU_SIKAI Then
                 PLList.Add(str)
             End If
         Next i

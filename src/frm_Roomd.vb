@@ -31,13 +31,13 @@ Public Class frm_Roomd
 
         PLList = New ArrayList
 
-        ' The scan stops at the first index whose counter is zero. Only named players with a
-        ' nonzero iYaku are offered.
+        ' The scan stops at the first index whose counter is zero. Only named players other than
+        ' the moderator (YAKU_SIKAI) are offered.
         For iRdIdx = 0 To GameProv.PLCount
             wkCount = Player_Counter(iRdIdx)
             If wkCount = 0 Then Exit For
             If GameProv.PLNameD(iRdIdx) <> "" AndAlso _
-             GameProv.Player(iRdIdx).iYaku <> 0 Then
+             GameProv.Player(iRdIdx).iYaku <> YAKU_SIKAI Then
                 PLList.Add(GameProv.PLNameD(iRdIdx))
             End If
         Next

@@ -36,8 +36,8 @@ Public Class frm_Voted
 		PLList = New ArrayList
 		For Lp = 0 To GameProv.PLCount
 			Buf = GameProv.PLNameD(Lp)
-			' Only named players with nonzero iYaku are listed.
-			If Buf <> "" AndAlso GameProv.Player(Lp).iYaku <> 0 Then
+			' Only named players other than the moderator (YAKU_SIKAI) are listed.
+			If Buf <> "" AndAlso GameProv.Player(Lp).iYaku <> YAKU_SIKAI Then
 				PLList.Add(Buf)
 			End If
 		Next Lp
