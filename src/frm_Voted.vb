@@ -4,9 +4,9 @@ Public Class frm_Voted
 	Const C_VOTE_BOXES As Integer = 20
 	
 	Dim PLList As ArrayList
-	Dim lblArray(39) As Label
-	Dim lnkArray(39) As LinkLabel
-	Dim OptArray(19) As RadioButton
+	Dim lblArray(C_VOTE_BOXES * 2 - 1) As Label
+	Dim lnkArray(C_VOTE_BOXES * 2 - 1) As LinkLabel
+	Dim OptArray(C_VOTE_BOXES - 1) As RadioButton
 	
 	Dim PopMenuLabel As Object
 	
@@ -146,8 +146,8 @@ Public Class frm_Voted
 			Lp = 1
 			' This checks the actual-vote labels 1, 3, ..., 39. The last filled one sets iSw: 1
 			' for Yes/No, -1 for a name.
-			Do Until Lp > 40
-				If lblArray(Lp).Text = "Yes" Or lblArray(Lp).Text = "No" Then
+			Do Until Lp > C_VOTE_BOXES * 2 - 1
+				If lblArray(Lp).Text = VOTE_YES Or lblArray(Lp).Text = VOTE_NO Then
 					iSw = 1
 				ElseIf lblArray(Lp).Text <> "" Then
 					iSw = -1
@@ -163,7 +163,7 @@ Public Class frm_Voted
 				'自分以外を調査する場合（同じ人物の重複を除去）
 				If bSkipSw Then
 					Lp2 = 0
-					Do Until Lp2 > 39
+					Do Until Lp2 > C_VOTE_BOXES * 2 - 1
 						If lblArray(Lp2).Text = CStr(PLList(Lp)) Then Cast = 99
 						Lp2 = Lp2 + 2
 					Loop
@@ -181,8 +181,8 @@ Public Class frm_Voted
 			If ctx_PLList.MenuItems.Count > 0 Then
 				ctx_PLList.MenuItems.Add("-")
 			End If
-			ctx_PLList.MenuItems.Add("Yes", New System.EventHandler(AddressOf mnu_PLList_Click))
-			ctx_PLList.MenuItems.Add("No", New System.EventHandler(AddressOf mnu_PLList_Click))
+			ctx_PLList.MenuItems.Add(VOTE_YES, New System.EventHandler(AddressOf mnu_PLList_Click))
+			ctx_PLList.MenuItems.Add(VOTE_NO, New System.EventHandler(AddressOf mnu_PLList_Click))
 		End If
 		
 		If ctx_PLList.MenuItems.Count > 0 Then
@@ -233,7 +233,7 @@ Public Class frm_Voted
 		
 		ShowTextAry.Clear()
 		
-		For Lp = 0 To 19
+		For Lp = 0 To C_VOTE_BOXES - 1
 			
 			VoteAry.Clear()
 			
@@ -323,9 +323,9 @@ Public Class frm_Voted
 			End If
 		Next Lp
 		' A "Yes" majority gives an empty result. A "No" majority counts as no lynch.
-		If sLast = "Yes" Then
+		If sLast = VOTE_YES Then
 			sLast = ""
-		ElseIf sLast = "No" Then
+		ElseIf sLast = VOTE_NO Then
 			sLast = "なし"
 		End If
 		
