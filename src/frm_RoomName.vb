@@ -20,7 +20,7 @@ Public Class frm_RoomName
         End Get
     End Property
 
-    Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frm_RoomName_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer, str As String
 
         '初期化

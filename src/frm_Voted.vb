@@ -27,7 +27,7 @@ Public Class frm_Voted
 		End Get
 	End Property
 	
-	Private Sub Form4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frm_Voted_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Dim Lp As Integer
 		Dim Buf As String
 		
