@@ -41,7 +41,7 @@ Public Class frm_RoomName
             lblArray(i).Location = New System.Drawing.Point(40 + 120 * i, 128)
             lblArray(i).Name = "lbl_member" & i.ToString
             lblArray(i).Size = New System.Drawing.Size(104, 16)
-            lblArray(i).Tag = CObj(i)
+            lblArray(i).Tag = i
             lblArray(i).Text = ""
             lblArray(i).BorderStyle = BorderStyle.Fixed3D
             lblArray(i).BackColor = Me.BackColor
@@ -160,14 +160,14 @@ Public Class frm_RoomName
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ALst As New ArrayList, item As Integer, j As Integer, str As String
+        Dim ALst As New ArrayList, j As Integer, str As String
 
         If opt_PLSel.Checked = True Then
             'プレイヤーを選択している場合
             ALst.Clear()
             For j = 0 To 2
-                If lblArray(item * 3 + j).Text <> "" Then
-                    ALst.Add(lblArray(item * 3 + j).Text)
+                If lblArray(j).Text <> "" Then
+                    ALst.Add(lblArray(j).Text)
                 End If
             Next j
 

@@ -120,7 +120,7 @@ Public Class frm_Voted
 		Index = Tmp.Tag
 		
 		If (Index Mod 2) = 0 Then
-			If CBool(Trim(CStr(lblArray(Index).Text <> ""))) Then
+			If lblArray(Index).Text <> "" Then
 				lblArray(Index + 1).Text = lblArray(Index).Text
 			End If
 		Else
