@@ -49,9 +49,9 @@ Module mod_JLEditor
     ''' "Bob: yo", "Ann: ok" gives Ann 2 and Bob 1.
     ''' </summary>
     Public Sub PickPlayer(ByVal s As String)
-        Dim i As Int32, [iF] As Int32, ReadLine As String
+        Dim i As Int32, iColon As Int32, ReadLine As String
         Dim objS As System.IO.StringReader
-        Dim iErr As Integer
+        Dim iFound As Integer
 
         'プレイヤーのリストを作成するための変数
         ReDim GameProv.Player(0)
@@ -65,20 +65,20 @@ Module mod_JLEditor
         i = 0
         ReadLine = objS.ReadLine
         While (Not ReadLine Is Nothing)
-            [iF] = ReadLine.IndexOf(":")
+            iColon = ReadLine.IndexOf(":")
             ' Requiring more than 0 also drops lines that start with a colon, since they carry no
             ' name.
-            If ([iF] > 0) Then
-                ReadLine = ReadLine.Substring(0, [iF])
+            If (iColon > 0) Then
+                ReadLine = ReadLine.Substring(0, iColon)
                 If (ReadLine <> "You see") Then
                     ' Needed because a name of only spaces still matches the pattern below.
                     If (Trim(ReadLine) <> "") Then
                         If (ReadLine.Substring(0, 1) <> "[") Then
                             If Regex.IsMatch(ReadLine, "^[a-zA-Z0-9 .\-']+$") Then
-                                iErr = PLSearch(ReadLine)
+                                iFound = PLSearch(ReadLine)
                                 ' PLSearch returns a String, and Option Strict Off converts it for
                                 ' this comparison.
-                                If iErr = -1 Then
+                                If iFound = -1 Then
                                     ReDim Preserve GameProv.Player(i)
                                     GameProv.Player(i).sName = ReadLine
                                     GameProv.Player(i).iNo = i
@@ -86,7 +86,7 @@ Module mod_JLEditor
                                     GameProv.Player(i).iYaku = YAKU_UNSETTING '-1:未設定
                                     i = i + 1
                                 Else
-                                    GameProv.Player(iErr).iSay += 1
+                                    GameProv.Player(iFound).iSay += 1
                                 End If
                             End If
                         End If
