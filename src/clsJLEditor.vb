@@ -76,8 +76,6 @@ Module mod_JLEditor
                         If (ReadLine.Substring(0, 1) <> "[") Then
                             If Regex.IsMatch(ReadLine, "^[a-zA-Z0-9 .\-']+$") Then
                                 iFound = PLSearch(ReadLine)
-                                ' PLSearch returns a String, and Option Strict Off converts it for
-                                ' this comparison.
                                 If iFound = -1 Then
                                     ReDim Preserve GameProv.Player(i)
                                     GameProv.Player(i).sName = ReadLine
@@ -102,13 +100,13 @@ Module mod_JLEditor
     End Sub
 
     ''' <summary>
-    ''' Returns the first matching index as a string, or -1 when the name is not in Player.
+    ''' Returns the first matching index, or -1 when the name is not in Player.
     ''' </summary>
-    Public Function PLSearch(ByVal sName As String) As String
+    Public Function PLSearch(ByVal sName As String) As Integer
         Dim i As Integer
         For i = 0 To GameProv.Player.GetUpperBound(0)
             If GameProv.Player(i).sName = sName Then
-                PLSearch = CStr(i)
+                PLSearch = i
                 Exit Function
             End If
         Next
